@@ -68,6 +68,7 @@ Public Class Form1
 
             ' Location, size and then column widths are applied in order. A bad value stops the
             ' later steps, and those keep their designer values.
+            Me.StartPosition = FormStartPosition.Manual
             Me.Location = New Point(tmp_l(0), tmp_l(1))
             Me.Size = New Size(CInt(tmp_s(0)), CInt(tmp_s(1)))
             L_Number.Width = CInt(tmp_n(0))
@@ -213,7 +214,7 @@ Public Class Form1
         next_s = ListView1.Items(s).SubItems(1).Text
 
         AxW2.URL = NowDR & "\" & next_s
-        T_name.Text = next_s : T_name.TabIndex = 1
+        T_name.Text = next_s : T_name.Tag = 1
         exit_path()
     End Sub
 
@@ -275,12 +276,12 @@ Public Class Form1
 
     Public Sub Button_Pause()
         Timer1.Enabled = False : B_Play.Image = My.Resources.Bplay : B_Play.Text = MPlay
-        B_Play.Tag = 1
+        B_Play.Tag = 0
     End Sub
 
     Public Sub Button_Play()
         Timer1.Enabled = True : B_Play.Image = My.Resources.Bpause : B_Play.Text = MPause
-        B_Play.Tag = 0
+        B_Play.Tag = 1
     End Sub
 
     Private Sub stop_b_Click(sender As Object, e As EventArgs) Handles B_Stop.Click
@@ -290,7 +291,7 @@ Public Class Form1
     Public Sub stop_state()
         ResetColor()
         Button_Pause()
-        T_name.TabIndex = 0 : Timer1.Enabled = False : T_Time.Text = "00:00" : T_name.Text = MNull
+        T_name.Tag = 0 : Timer1.Enabled = False : T_Time.Text = "00:00" : T_name.Text = MNull
         AxW2.Ctlcontrols.stop()
     End Sub
 
