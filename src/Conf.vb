@@ -46,6 +46,9 @@ Public Class Conf
             Dim T As String()                               '設定T
 
             '設定清單項目
+            ' Lines that don't match up end the list at the first entry short of a path or filter;
+            ' the window still opens, so the libraries can be set again.
+            Try
             For X As Byte = 0 To Q.Length - 1
                 ' The three lines are parallel. Entry X takes item X of each one.
                 T = New String() {W(X), V(X)}
@@ -55,6 +58,8 @@ Public Class Conf
                 ' missing are shown red.
                 If Not IO.Directory.Exists(W(X)) And Not IO.Directory.Exists(Application.StartupPath & W(X).Remove(0, 1)) Then ListView1.Items(X).ForeColor = Color.Red
             Next
+            Catch ex As Exception
+            End Try
         End If
     End Sub
 

@@ -46,10 +46,10 @@ Module Harness
     ''' </summary>
     Sub WriteConfig(ByVal names As String, ByVal paths As String, ByVal values As String, Optional ByVal language As String = "2",
                     Optional ByVal state As String = "Progressive;450,420;50,355;200,200")
-        Dim values2() As String = state.Split(";"c)
+        Dim parts() As String = state.Split(";"c)
         IO.Directory.CreateDirectory(Home & "/config")
         IO.File.WriteAllText(Home & "/config/Data1.config", String.Join(vbCrLf, "[Name]", names, "[Path]", paths, "[Values]", values, "[Languages]", language))
-        IO.File.WriteAllText(Home & "/config/Data2.config", String.Join(vbCrLf, "[State]", values2(0), "[Windows]", values2(1), "[Column]", values2(2), "[Location]", values2(3)))
+        IO.File.WriteAllText(Home & "/config/Data2.config", String.Join(vbCrLf, "[State]", parts(0), "[Windows]", parts(1), "[Column]", parts(2), "[Location]", parts(3)))
     End Sub
 
     ''' <summary>
