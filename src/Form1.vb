@@ -68,6 +68,7 @@ Public Class Form1
 
             ' Location, size and then column widths are applied in order. A bad value stops the
             ' later steps, and those keep their designer values.
+            ' The saved location takes the place of the designer's centred start.
             Me.StartPosition = FormStartPosition.Manual
             Me.Location = New Point(tmp_l(0), tmp_l(1))
             Me.Size = New Size(CInt(tmp_s(0)), CInt(tmp_s(1)))
