@@ -74,7 +74,6 @@ Namespace AxWMPLib
         Private ReadOnly Clock As New Stopwatch
         Private WithEvents EndTimer As New Timer
         Private Offset, Length As Double
-        Private MediaURL As String = ""
 
         Public Sub New()
             _Ctlcontrols = New PlayerControls(Me)
@@ -85,10 +84,10 @@ Namespace AxWMPLib
         ''' </summary>
         Public Property URL As String
             Get
-                Return MediaURL
+                Return currentMedia.sourceURL
             End Get
             Set(ByVal value As String)
-                MediaURL = value : currentMedia.sourceURL = value
+                currentMedia.sourceURL = value
                 EndTimer.Stop() : Clock.Reset() : Offset = 0
                 _playState = WMPLib.WMPPlayState.wmppsUndefined
                 If IO.File.Exists(value) Then
@@ -121,8 +120,17 @@ Namespace AxWMPLib
             End Get
         End Property
 
+        ''' <summary>
+        ''' A track is under way: playing or paused.
+        ''' </summary>
+        Private ReadOnly Property Started As Boolean
+            Get
+                Return playState = WMPLib.WMPPlayState.wmppsPlaying OrElse playState = WMPLib.WMPPlayState.wmppsPaused
+            End Get
+        End Property
+
         Friend Function PositionString() As String
-            If playState <> WMPLib.WMPPlayState.wmppsPlaying AndAlso playState <> WMPLib.WMPPlayState.wmppsPaused Then Return ""
+            If Not Started Then Return ""
             Dim Seconds As Integer = Math.Floor(Position)
             Return (Seconds \ 60).ToString("00") & ":" & (Seconds Mod 60).ToString("00")
         End Function
@@ -148,7 +156,7 @@ Namespace AxWMPLib
         ''' </summary>
         Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
             MyBase.OnMouseClick(e)
-            If playState <> WMPLib.WMPPlayState.wmppsPlaying AndAlso playState <> WMPLib.WMPPlayState.wmppsPaused Then Return
+            If Not Started Then Return
             Offset = Length * e.X / Width : Clock.Reset()
             If playState = WMPLib.WMPPlayState.wmppsPlaying Then Clock.Start() : StartEndTimer()
             RaiseEvent PositionChange(Me, New _WMPOCXEvents_PositionChangeEvent)
