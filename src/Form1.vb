@@ -386,7 +386,7 @@ Public Class Form1
         Ts += 1
         If Ts = 60 Then : Tm += 1 : Ts = 0 : End If
         ' Timer1 ticks every 1000 ms. With Tm 3 and Ts 7 the label shows "03:07".
-        If Ts < 10 Then : T_Time.Text = "0" & Tm & ":0" & Ts : Else : T_Time.Text = "0" & Tm & ":" & Ts : End If
+        If Ts < 10 Then : T_Time.Text = Format(Tm, "00") & ":0" & Ts : Else : T_Time.Text = Format(Tm, "00") & ":" & Ts : End If
     End Sub
 
     Public Sub Reset_TimeText()

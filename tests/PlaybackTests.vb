@@ -128,14 +128,14 @@ Public Class PlaybackTests
     End Sub
 
     <Fact> Sub ElapsedTime_CountsEachSecond_AndGoesOnFromASeek()
-        MakeLibrary("Lib1", 240 * Second, "Long.mp3")
+        MakeLibrary("Lib1", 1260 * Second, "Long.mp3")
         WriteConfig("Lib1", "~\Lib1", "")
         OnUi(Sub()
                  Dim main As Form1 = StartMain()
                  PlayRow(main, 0)
                  Assert.True(WaitFor(Function() main.T_Time.Text = "00:01"))
                  Raise(main.AxW2, "MouseClick", New MouseEventArgs(MouseButtons.Left, 1, main.AxW2.Width \ 2, 5, 0))
-                 Assert.True(WaitFor(Function() main.T_Time.Text = "02:01"))
+                 Assert.True(WaitFor(Function() main.T_Time.Text = "10:31"))
              End Sub)
     End Sub
 

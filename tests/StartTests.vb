@@ -52,11 +52,12 @@ Public Class StartTests
 
     <Fact> Sub SecondStart_EndsAtOnce_AndTheFirstKeepsRunning()
         WriteConfig("Lib1", "~\Lib1", "")
-        Dim program As String = IO.Path.Combine(Home, "TinyPlayer.exe")
-        Dim first As Process = Process.Start("mono", """" & program & """"), second As Process = Nothing
+        ' Started as the README starts it, through the runtime copy named after the program.
+        Dim runtime As String = IO.Path.Combine(Home, "TinyPlayer"), program As String = """" & runtime & ".exe"""
+        Dim first As Process = Process.Start(runtime, program), second As Process = Nothing
         Try
             Threading.Thread.Sleep(3000)
-            second = Process.Start("mono", """" & program & """")
+            second = Process.Start(runtime, program)
             Assert.True(second.WaitForExit(5000))
             Assert.False(first.HasExited)
         Finally
