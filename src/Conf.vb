@@ -40,9 +40,9 @@ Public Class Conf
 
         ' An empty names line means no entries. Splitting it would still give one empty entry.
         If Not LoadData1(1) = "" Then
-            Dim Q() As String = (LoadData1(1)).Split(",")           '設定資料
-            Dim W() As String = (LoadData1(3)).Split(",")           '設定資料
-            Dim V() As String = (LoadData1(5)).Split(",")           '設定資料
+            Dim Q() As String = SplitList(LoadData1(1))           '設定資料
+            Dim W() As String = SplitList(LoadData1(3))           '設定資料
+            Dim V() As String = SplitList(LoadData1(5))           '設定資料
             Dim T As String()                               '設定T
 
             '設定清單項目
@@ -76,11 +76,12 @@ Public Class Conf
         If ListView1.Items.Count > 0 Then
 
             For i As Byte = 0 To ListView1.Items.Count - 1
-                N += ListView1.Items(i).SubItems(0).Text & ","
-                P += ListView1.Items(i).SubItems(1).Text & ","
-                V += ListView1.Items(i).SubItems(2).Text & ","
+                N += ListView1.Items(i).SubItems(0).Text.Replace(",", vbTab) & ","
+                P += ListView1.Items(i).SubItems(1).Text.Replace(",", vbTab) & ","
+                V += ListView1.Items(i).SubItems(2).Text.Replace(",", vbTab) & ","
             Next
-            ' Remove drops the trailing comma added in the loop.
+            ' A comma inside a name, path or filter is written as a tab, which SplitList turns
+            ' back. Remove drops the trailing comma added in the loop.
             save = "[Name]" & vbCrLf & N.Remove(N.Length - 1) & vbCrLf & "[Path]" & vbCrLf & P.Remove(P.Length - 1) & vbCrLf & "[Values]" & vbCrLf & V.Remove(V.Length - 1) & vbCrLf & "[Languages]" & vbCrLf & LanN
         End If
         System.IO.File.WriteAllText(Application.StartupPath & "\config\Data1.config", save)
@@ -195,17 +196,20 @@ Public Class Conf
             Dim D_0 As String = ListView1.Items(id - 1).SubItems(0).Text
             Dim D_1 As String = ListView1.Items(id - 1).SubItems(1).Text
             Dim D_2 As String = ListView1.Items(id - 1).SubItems(2).Text
+            Dim C0 As Color = ListView1.SelectedItems(0).ForeColor, C_0 As Color = ListView1.Items(id - 1).ForeColor
 
             With ListView1.Items(id - 1)
                 .SubItems(0).Text = D0
                 .SubItems(1).Text = D1
                 .SubItems(2).Text = D2
+                .ForeColor = C0
             End With
 
             With ListView1.Items(id)
                 .SubItems(0).Text = D_0
                 .SubItems(1).Text = D_1
                 .SubItems(2).Text = D_2
+                .ForeColor = C_0
             End With
 
             ListView1.Items(id - 1).Selected = True
@@ -227,17 +231,20 @@ Public Class Conf
             Dim D_0 As String = ListView1.Items(id + 1).SubItems(0).Text
             Dim D_1 As String = ListView1.Items(id + 1).SubItems(1).Text
             Dim D_2 As String = ListView1.Items(id + 1).SubItems(2).Text
+            Dim C0 As Color = ListView1.SelectedItems(0).ForeColor, C_0 As Color = ListView1.Items(id + 1).ForeColor
 
             With ListView1.Items(id + 1)
                 .SubItems(0).Text = D0
                 .SubItems(1).Text = D1
                 .SubItems(2).Text = D2
+                .ForeColor = C0
             End With
 
             With ListView1.Items(id)
                 .SubItems(0).Text = D_0
                 .SubItems(1).Text = D_1
                 .SubItems(2).Text = D_2
+                .ForeColor = C_0
             End With
 
             ListView1.Items(id + 1).Selected = True

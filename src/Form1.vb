@@ -25,7 +25,9 @@ Public Class Form1
         ' Data2.config is four pairs of lines, a header then a value. Form1_Load reads indexes 1,
         ' 3, 5 and 7, so adding or reordering a section shifts those reads. Example: "[Windows]"
         ' followed by "450,420".
-        write_data = "[State]" & vbCrLf & state & vbCrLf & "[Windows]" & vbCrLf & Me.Width & "," & Me.Height & vbCrLf & "[Column]" & vbCrLf & L_Number.Width & "," & L_MusicName.Width & vbCrLf & "[Location]" & vbCrLf & Me.Location.X & "," & Me.Location.Y
+        ' A minimized window's own bounds are not the ones to restore.
+        Dim b As Rectangle = If(Me.WindowState = FormWindowState.Minimized, Me.RestoreBounds, Me.Bounds)
+        write_data = "[State]" & vbCrLf & state & vbCrLf & "[Windows]" & vbCrLf & b.Width & "," & b.Height & vbCrLf & "[Column]" & vbCrLf & L_Number.Width & "," & L_MusicName.Width & vbCrLf & "[Location]" & vbCrLf & b.X & "," & b.Y
         IO.File.WriteAllText(Application.StartupPath & "\config\Data2.config", write_data)
 
     End Sub
@@ -52,7 +54,7 @@ Public Class Form1
             Case "Repeat"
                 B_Repeat.Checked = True
             Case Else
-                B_Random.Checked = True
+                state = "Random" : B_Random.Checked = True
         End Select
 
         Try
@@ -129,6 +131,8 @@ Public Class Form1
 
         ListView1.Items.Clear()
         Dim CC As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(ReadPath)
+        ' A folder deleted or renamed since leaves the list empty.
+        If Not CC.Exists Then Exit Sub
         Dim P() As IO.FileInfo = CC.GetFiles()
         Dim M As IO.FileInfo
         Dim Type As String = ""
@@ -150,6 +154,8 @@ Public Class Form1
         Try : If ListView1.Items(s).SubItems(1).Text = next_s Then SetColor()
         Catch ex As Exception
         End Try
+        ' On a shorter list s moves to its last row, so Previous and Repeat find a row there.
+        If s >= ListView1.Items.Count Then s = Math.Max(ListView1.Items.Count - 1, 0)
 
     End Sub
 
@@ -157,9 +163,9 @@ Public Class Form1
         ' The old highlight is cleared first, while s still refers to the current list.
         ResetColor()
         LoadData1 = IO.File.ReadAllLines(Application.StartupPath & "\config\Data1.config")
-        S_Name = LoadData1(1).Split(",")
-        S_Path = LoadData1(3).Split(",")
-        S_Values = LoadData1(5).Split(",")
+        S_Name = SplitList(LoadData1(1))
+        S_Path = SplitList(LoadData1(3))
+        S_Values = SplitList(LoadData1(5))
         If S_Path(N).StartsWith("~") Then : ReadPath = Application.StartupPath & S_Path(N).Remove(0, 1) : Else : ReadPath = S_Path(N) : End If
 
         NowDR = ReadPath : DirBox.Text = S_Name(N)
@@ -208,7 +214,8 @@ Public Class Form1
         SetColor()
         Button_Play()
         Set_nextM_URL_Mname_checkPath()
-        Timer1.Enabled = True
+        ' The counter stays off when exit_path stopped playback.
+        Timer1.Enabled = (B_Play.Text = MPause)
     End Sub
 
     Public Sub Set_nextM_URL_Mname_checkPath()
@@ -314,7 +321,8 @@ Public Class Form1
                 End Select
             End If
         End If
-        Set_nextM_URL_Mname_checkPath()
+        ' An empty list has no row to load.
+        If B_Play.Enabled Then Set_nextM_URL_Mname_checkPath()
     End Sub
 
     Private Sub 循序播放_Click(sender As Object, e As EventArgs) Handles B_Progress.Click
@@ -364,8 +372,13 @@ Public Class Form1
 
     Public Sub exit_path()
         If AxW2.URL <> "" Then
-            ' A file that has vanished gets icon 2, and playback moves on by the current mode.
-            If Not IO.File.Exists(AxW2.currentMedia.sourceURL) Then ListView1.Items(s).ImageIndex = 2 : When_Time_Up_Next_music()
+            ' A file that has vanished gets icon 2, and playback moves on by the current mode. It
+            ' stops instead in Repeat, which would load the same file again, and when no file of
+            ' the list is left.
+            If Not IO.File.Exists(AxW2.currentMedia.sourceURL) Then
+                ListView1.Items(s).ImageIndex = 2
+                If state = "Repeat" Or Not ListView1.Items.Cast(Of ListViewItem).Any(Function(i) IO.File.Exists(NowDR & "\" & i.SubItems(1).Text)) Then stop_state() Else When_Time_Up_Next_music()
+            End If
         End If
     End Sub
 

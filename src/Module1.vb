@@ -76,4 +76,8 @@ Module Module1
         Conf.TabP2.Text = Texts(17)                 '语言选择
         Conf.G_Language.Text = Texts(18)
     End Sub
+    ' Splits a Data1.config line into its items; Conf's save writes a comma inside an item as a tab.
+    Public Function SplitList(ByVal Line As String) As String()
+        Return Array.ConvertAll(Line.Split(","), Function(Item) Item.Replace(vbTab, ","))
+    End Function
 End Module

@@ -54,7 +54,8 @@ Public Class PlaybackTests
 
     <Fact> Sub PreviousAndNext_MoveOneRow_WrappingAround()
         MakeLibrary("Lib1", 60 * Second, "One.mp3", "Two.mp3", "Three.mp3")
-        WriteConfig("Lib1", "~\Lib1", "")
+        MakeLibrary("Lib2", 60 * Second, "Four.mp3")
+        WriteConfig("Lib1,Lib2", "~\Lib1,~\Lib2", ",")
         OnUi(Sub()
                  Dim main As Form1 = StartMain()
                  Dim rows() As String = Names(main.ListView1)
@@ -67,13 +68,18 @@ Public Class PlaybackTests
                  main.B_Next.PerformClick()
                  Assert.Equal(rows(1), main.T_name.Text)
                  Assert.True(WaitFor(Function() main.AxW2.playState = WMPPlayState.wmppsPlaying))
+                 ' From the last row of a longer list, Previous on a shorter one stays inside it.
+                 PlayRow(main, 2) : main.DirBox.DropDownItems(1).PerformClick()
+                 main.B_Pre.PerformClick()
+                 Assert.Equal("Four.mp3", main.T_name.Text)
              End Sub)
     End Sub
 
     <Fact> Sub TrackEnd_GoesOnByTheCheckedMode()
         MakeLibrary("Lib1", 60 * Second, "One.mp3", "Two.mp3", "Three.mp3")
         IO.File.WriteAllBytes(Home & "/Lib1/Short.mp3", New Byte(Second \ 2) {})
-        WriteConfig("Lib1", "~\Lib1", "")
+        MakeLibrary("Empty", 1)
+        WriteConfig("Lib1,Empty", "~\Lib1,~\Empty", ",")
         OnUi(Sub()
                  Dim main As Form1 = StartMain()
                  Dim rows() As String = Names(main.ListView1)
@@ -92,6 +98,9 @@ Public Class PlaybackTests
                      Assert.True(WaitFor(Function() ends >= 1 AndAlso player.playState = WMPPlayState.wmppsPlaying))
                      If m < 3 Then Assert.Equal(expected(m), main.T_name.Text) Else Assert.Contains(main.T_name.Text, rows)
                  Next
+                 ' A track that ends after the list was reloaded to an empty folder stops playback.
+                 PlayRow(main, i) : main.DirBox.DropDownItems(1).PerformClick()
+                 Assert.True(WaitFor(Function() main.T_name.Text = "None" AndAlso player.playState = WMPPlayState.wmppsStopped))
              End Sub)
     End Sub
 
@@ -107,6 +116,14 @@ Public Class PlaybackTests
                  PlayRow(main, i)
                  Assert.True(WaitFor(Function() main.T_name.Text = rows((i + 2) Mod 3)))
                  Assert.Equal(2, main.ListView1.Items((i + 1) Mod 3).ImageIndex)
+                 ' Repeat can't load a missing file again, and no mode goes on once no file is left: both stop.
+                 Dim playGone As Action(Of Integer) = Sub(r)
+                                                          IO.File.Delete(Home & "/Lib1/" & rows(r))
+                                                          main.ListView1.Items(r).Selected = True : Raise(main.ListView1, "DoubleClick", EventArgs.Empty)
+                                                          Assert.Equal({"None", "2", "False"}, {main.T_name.Text, main.ListView1.Items(r).ImageIndex.ToString, main.Timer1.Enabled.ToString})
+                                                      End Sub
+                 main.B_Repeat.PerformClick() : playGone((i + 2) Mod 3)
+                 main.B_Progress.PerformClick() : playGone(i)
              End Sub)
     End Sub
 

@@ -75,6 +75,25 @@ Public Class SettingsTests
              End Sub)
     End Sub
 
+    <Fact> Sub Save_KeepsCommasInANamePathAndFilter()
+        MakeLibrary("Rock, Pop", 16000, "Rock, Pop.mp3", "Jazz.mp3")
+        WriteConfig("Lib1", "~\Lib1", "")
+        OnUi(Sub()
+                 Dim main As Form1 = StartMain()
+                 Dim settings As Conf = OpenSettings(main)
+                 settings.ListView1.Items(0).Selected = True
+                 Answer(DialogResult.OK, IO.Path.Combine(Home, "Rock, Pop"))
+                 settings.B_Explore.PerformClick()
+                 settings.T0.Text = "Rock, Pop" : Raise(settings.T0, "KeyUp", New KeyEventArgs(Keys.P))
+                 settings.T2.Text = "k, p" : Raise(settings.T2, "KeyUp", New KeyEventArgs(Keys.P))
+                 Answer(DialogResult.Yes)
+                 settings.B_Save.PerformClick()
+                 Assert.Equal({"Rock, Pop", "Rock, Pop.mp3"}, {main.DirBox.Text, String.Join("|", Names(main.ListView1))})
+                 settings = OpenSettings(main)
+                 Assert.Equal({"Rock, Pop", "~" & IO.Path.DirectorySeparatorChar & "Rock, Pop", "k, p"}, settings.ListView1.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))
+             End Sub)
+    End Sub
+
     <Fact> Sub Close_LeavesSettingsWithoutSaving()
         WriteConfig("Lib1", "~\Lib1", "")
         Dim before As String = IO.File.ReadAllText(Home & "/config/Data1.config")
