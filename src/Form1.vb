@@ -322,7 +322,7 @@ Public Class Form1
             End If
         End If
         ' An empty list has no row to load.
-        If B_Play.Enabled Then Set_nextM_URL_Mname_checkPath()
+        If ListView1.Items.Count > 0 Then Set_nextM_URL_Mname_checkPath()
     End Sub
 
     Private Sub 循序播放_Click(sender As Object, e As EventArgs) Handles B_Progress.Click
