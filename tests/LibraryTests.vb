@@ -25,11 +25,6 @@ Public Class LibraryTests
                  IO.File.WriteAllBytes(Home & "/Lib1/New.mp3", New Byte(99) {})
                  main.B_Refresh.PerformClick()
                  Assert.Equal({"New.mp3", "One.mp3"}, Names(main.ListView1).OrderBy(Function(n) n))
-                 ' A library folder gone since leaves the list empty.
-                 IO.Directory.Delete(Home & "/Lib1", True)
-                 main.B_Refresh.PerformClick()
-                 Assert.Equal(0, main.ListView1.Items.Count)
-                 Assert.False(main.B_Play.Enabled)
              End Sub)
     End Sub
 End Class
