@@ -23,7 +23,7 @@ Public Class Conf
             End If
         End If
     End Sub
-    Private Sub Config_t_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Conf_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This uses the LoadData1 already held; the config file is only reread a few lines further
         ' down.
         ReadLanConfS(LoadData1(7))       '讀取語系設定(設定介面)
@@ -90,20 +90,20 @@ Public Class Conf
         ReadLanFormS(LoadData1(7))   '讀取語系設定 主頁面
         ReadLanConfS(LoadData1(7))   '讀取語系設定 設定頁面
         If ListView1.Items.Count > 0 Then
-            Form1.LoadConfigA(0)
+            Form1.LoadConfig(0)
             Form1.LoadDir()
-            ' A failure here is ignored so that LoadConfigB still runs.
+            ' A failure here is ignored so that SetPlayButtons still runs.
             Try
                 Form1.LoadFile(0)
             Catch ex As Exception
             End Try
-            Form1.LoadConfigB()
+            Form1.SetPlayButtons()
         Else
             ' With no entries, the main window is emptied instead of reloaded.
             Form1.DirBox.DropDownItems.Clear()
             Form1.B_ErrorMsg.Visible = False
             Form1.ListView1.Items.Clear()
-            Form1.LoadConfigB()
+            Form1.SetPlayButtons()
         End If
         ' Only Yes closes the window. No leaves it open for more edits.
         If MsgBox(Config1, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then Me.Dispose()
@@ -149,7 +149,7 @@ Public Class Conf
         End Try
     End Sub
 
-    Private Sub new1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_New.Click
+    Private Sub new_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_New.Click
         Dim fbd As New FolderBrowserDialog  '設定瀏覽資料夾
         fbd.ShowDialog()                    '開啟瀏覽資料夾
         Dim p() As String = (fbd.SelectedPath).Split("\")

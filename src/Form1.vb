@@ -86,17 +86,17 @@ Public Class Form1
         End Try
 
         Try
-            LoadConfigA(0)
+            LoadConfig(0)
             LoadDir()
         Catch ex As Exception
             MsgBox(FormT4) : Conf.Show()
         End Try
 
         Try
-            ' If the listing fails, LoadConfigB is skipped and the play buttons keep their
+            ' If the listing fails, SetPlayButtons is skipped and the play buttons keep their
             ' designer state, which is disabled.
             LoadFile(0)
-            LoadConfigB()
+            SetPlayButtons()
         Catch ex As Exception
         End Try
 
@@ -159,7 +159,7 @@ Public Class Form1
 
     End Sub
 
-    Public Sub LoadConfigA(N As Byte) '顯示當前音樂庫
+    Public Sub LoadConfig(N As Byte) '顯示當前音樂庫
         ' The old highlight is cleared first, while s still refers to the current list.
         ResetColor()
         LoadData1 = IO.File.ReadAllLines(Application.StartupPath & "\config\Data1.config")
@@ -173,7 +173,7 @@ Public Class Form1
 
     End Sub
 
-    Public Sub LoadConfigB() '顯示下半panel
+    Public Sub SetPlayButtons() '顯示下半panel
         If ListView1.Items.Count > 0 Then
             B_Play.Enabled = True
             B_Next.Enabled = True
@@ -214,7 +214,7 @@ Public Class Form1
         SetColor()
         Button_Play()
         Set_nextM_URL_Mname_checkPath()
-        ' The counter stays off when exit_path stopped playback.
+        ' The counter stays off when check_path stopped playback.
         Timer1.Enabled = (B_Play.Text = MPause)
     End Sub
 
@@ -223,11 +223,11 @@ Public Class Form1
 
         AxW2.URL = NowDR & "\" & next_s
         T_name.Text = next_s : T_name.Tag = 1
-        exit_path()
+        check_path()
     End Sub
 
     Private Sub 重新載入ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles B_Refresh.Click
-        If NowDR <> "" Then LoadConfigA(NowItemTag) : LoadFile(NowItemTag) : LoadConfigB()
+        If NowDR <> "" Then LoadConfig(NowItemTag) : LoadFile(NowItemTag) : SetPlayButtons()
 
     End Sub
 
@@ -258,7 +258,7 @@ Public Class Form1
         Select Case state
             Case "Random"
                 ' The upper bound is exclusive, so any row can come up, including the current one.
-                Dim breed As New Random : s = breed.Next(0, ListView1.Items.Count)
+                Dim rand As New Random : s = rand.Next(0, ListView1.Items.Count)
             Case Else
                 ' This wraps around: with 5 rows, s = 4 goes to 0.
                 If (s + 1) <= (ListView1.Items.Count - 1) Then : s += 1 : Else : s = 0 : End If
@@ -358,7 +358,7 @@ Public Class Form1
         End Select
     End Sub
 
-    Private Sub TrackBar_Scroll1(sender As Object, e As EventArgs) Handles TrackBar.Scroll
+    Private Sub TrackBar_Scroll(sender As Object, e As EventArgs) Handles TrackBar.Scroll
         ' B_Volume.Text names the action the button offers: MVol while muted, Mmute while sound is
         ' on. Moving the slider while muted therefore unmutes.
         If B_Volume.Text = MVol Then
@@ -370,7 +370,7 @@ Public Class Form1
         End If
     End Sub
 
-    Public Sub exit_path()
+    Public Sub check_path()
         If AxW2.URL <> "" Then
             ' A file that has vanished gets icon 2, and playback moves on by the current mode. It
             ' stops instead in Repeat, which would load the same file again, and when no file of
@@ -382,7 +382,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub vol_Click_1(sender As Object, e As EventArgs) Handles B_Volume.Click
+    Private Sub vol_Click(sender As Object, e As EventArgs) Handles B_Volume.Click
         Select Case B_Volume.Text
             Case Mmute
                 B_Volume.Text = MVol : B_Volume.Image = My.Resources.mute : AxW2.settings.volume = 0 : TrackBar.Value = 0
@@ -407,9 +407,9 @@ Public Class Form1
 
     Private Sub DirBox_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles DirBox.DropDownItemClicked
         If e.ClickedItem.Tag <> -1 Then
-            LoadConfigA(CByte(e.ClickedItem.Tag))
+            LoadConfig(CByte(e.ClickedItem.Tag))
             LoadFile(CByte(e.ClickedItem.Tag))
-            LoadConfigB()
+            SetPlayButtons()
         End If
     End Sub
 
