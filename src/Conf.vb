@@ -106,7 +106,7 @@ Public Class Conf
             Form1.SetPlayButtons()
         End If
         ' Only Yes closes the window. No leaves it open for more edits.
-        If MsgBox(Config1, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then Me.Dispose()
+        If MsgBox(MsgSaved, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then Me.Dispose()
     End Sub
 
     Private Sub nosave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Close.Click

@@ -89,7 +89,7 @@ Public Class Form1
             LoadConfig(0)
             LoadDir()
         Catch ex As Exception
-            MsgBox(FormT4) : Conf.Show()
+            MsgBox(MsgFormat) : Conf.Show()
         End Try
 
         Try
@@ -104,7 +104,7 @@ Public Class Form1
 
     Public Sub LoadDir()
         DirBox.DropDownItems.Clear()
-        B_ErrorMsg.ToolTipText = FormT5
+        B_ErrorMsg.ToolTipText = TipMissingDirs
         B_ErrorMsg.Visible = False
 
         ' The counter is a Byte. S_Path and S_Values need at least as many entries as S_Name.
@@ -123,7 +123,7 @@ Public Class Form1
             End If
             ' DropDownItems(i) is the item just added, because the list was cleared and each pass
             ' adds exactly one.
-            DirBox.DropDownItems(i).ToolTipText = S_Path(i) & vbCrLf & FormT6 & S_Values(i)
+            DirBox.DropDownItems(i).ToolTipText = S_Path(i) & vbCrLf & TipFilter & S_Values(i)
         Next
     End Sub
 

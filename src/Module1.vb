@@ -2,13 +2,12 @@ Module Module1
     Private MyLan As New Languages.Langu                         '语言模块类
     
     Public Version As String = "Tiny Player 3.2.1013"           '版本号
-    Public LoadData1() As String                                '窗体上的文本
-    Public LoadData2() As String                                'Conf窗体上的文本
-    Public Config1 As String                                    '调用配置文件时
-    Public Config2 As String                                    '调用语言文件时
-    Public FormT4 As String                                     '标题4
-    Public FormT5 As String                                     '标题5
-    Public FormT6 As String                                     '标题6
+    Public LoadData1() As String                                'Data1.config 的各行
+    Public LoadData2() As String                                'Data2.config 的各行
+    Public MsgSaved As String                                   '保存后的询问
+    Public MsgFormat As String                                  '配置文件格式未知时
+    Public TipMissingDirs As String                             '找不到的文件夹
+    Public TipFilter As String                                  '筛选值
     Public MPlay As String                                      '音乐播放时文本
     Public MPause As String                                     '音乐暂停时文本
     Public MVol As String                                       '音乐音量时文本
@@ -42,10 +41,10 @@ Module Module1
         Form1.L_MusicName.Text = Texts(13)
         Form1.B_Config.Text = Texts(14)
         Form1.B_Refresh.Text = Texts(15)
-        Config1 = Texts(20)                         '"配置"
-        FormT4 = Texts(22)                          '未知格式的文件
-        FormT5 = Texts(23)                          '目标目录不是完整路径
-        FormT6 = Texts(24)                          '源目录不存在！
+        MsgSaved = Texts(20)                        '保存后的询问
+        MsgFormat = Texts(22)                       '未知格式的文件
+        TipMissingDirs = Texts(23)                  '找不到的文件夹
+        TipFilter = Texts(24)                       '筛选值
         MPlay = Texts(25)                           '播放
         MPause = Texts(26)                          '暂停
         MVol = Texts(27)                            '音量
