@@ -5,7 +5,7 @@ Public Class Conf
         If ListView1.SelectedItems.Count > 0 Then '確認是否選到項目
             Dim fbd As New FolderBrowserDialog  '設定瀏覽資料夾
             fbd.ShowDialog()                    '開啟瀏覽資料夾
-            Dim p() As String = (fbd.SelectedPath).Split("\")
+            Dim p() As String = fbd.SelectedPath.Split("\")
             If Not fbd.SelectedPath = "" Then
                 T0.Text = p(p.Length - 1)     '設定TEXTBOX1顯示資料夾的顯示名稱
                 ListView1.SelectedItems(0).SubItems(0).Text = p(p.Length - 1)
@@ -152,7 +152,7 @@ Public Class Conf
     Private Sub new_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_New.Click
         Dim fbd As New FolderBrowserDialog  '設定瀏覽資料夾
         fbd.ShowDialog()                    '開啟瀏覽資料夾
-        Dim p() As String = (fbd.SelectedPath).Split("\")
+        Dim p() As String = fbd.SelectedPath.Split("\")
         If Not fbd.SelectedPath = "" Then
             T0.Text = p(p.Length - 1)     '設定TEXTBOX1顯示資料夾的顯示名稱
             ListView1.Items.Add(p(p.Length - 1))

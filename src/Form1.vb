@@ -80,7 +80,7 @@ Public Class Form1
         End Try
 
         Try
-            Dim c As Byte = CByte(LoadData1(7)) : ReadLanFormS(c)
+            ReadLanFormS(CByte(LoadData1(7)))
         Catch ex As Exception
             ReadLanFormS(2)
         End Try
@@ -130,22 +130,22 @@ Public Class Form1
     Public Sub LoadFile(N As Byte) '顯示庫資料夾內待播歌曲
 
         ListView1.Items.Clear()
-        Dim CC As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(ReadPath)
+        Dim Folder As New IO.DirectoryInfo(ReadPath)
         ' A folder deleted or renamed since leaves the list empty.
-        If Not CC.Exists Then Exit Sub
-        Dim P() As IO.FileInfo = CC.GetFiles()
-        Dim M As IO.FileInfo
+        If Not Folder.Exists Then Exit Sub
+        Dim Files() As IO.FileInfo = Folder.GetFiles()
+        Dim File As IO.FileInfo
         Dim Type As String = ""
         Dim mMusic As Integer = 0
 
-        For Each M In P
-            Type = M.Extension.ToLower
+        For Each File In Files
+            Type = File.Extension.ToLower
             ' The filter is a case-insensitive substring of the file name.
-            If (Type = ".mp3" Or Type = ".wma") And M.Name.ToLower.Contains(S_Values(N).ToLower) Then
+            If (Type = ".mp3" Or Type = ".wma") And File.Name.ToLower.Contains(S_Values(N).ToLower) Then
                 mMusic += 1
                 ' The list was cleared above, so the new row sits at mMusic - 1. Image 1 is the
                 ' music icon.
-                ListView1.Items.Add(mMusic & ".").SubItems.Add(M.Name) : ListView1.Items(mMusic - 1).ImageIndex = 1
+                ListView1.Items.Add(mMusic & ".").SubItems.Add(File.Name) : ListView1.Items(mMusic - 1).ImageIndex = 1
             End If
         Next
 
@@ -209,7 +209,7 @@ Public Class Form1
         ' The timer and highlight were already reset above, even when nothing is selected.
         If ListView1.SelectedItems.Count = 0 Then Exit Sub
 
-        next_s = (ListView1.SelectedItems(0).SubItems(1).Text)
+        next_s = ListView1.SelectedItems(0).SubItems(1).Text
         s = ListView1.SelectedItems(0).Index
         SetColor()
         Button_Play()
