@@ -49,15 +49,15 @@ Public Class Conf
             ' Lines that don't match up end the list at the first entry short of a path or filter;
             ' the window still opens, so the libraries can be set again.
             Try
-            For X As Byte = 0 To Q.Length - 1
-                ' The three lines are parallel. Entry X takes item X of each one.
-                T = New String() {W(X), V(X)}
-                ListView1.Items.Add(Q(X)).SubItems.AddRange(T)
-                ' Paths starting with "~" are relative to the program folder. Remove(0, 1) drops
-                ' the "~", so "~\Music" checks StartupPath & "\Music". Entries whose folder is
-                ' missing are shown red.
-                If Not IO.Directory.Exists(W(X)) And Not IO.Directory.Exists(Application.StartupPath & W(X).Remove(0, 1)) Then ListView1.Items(X).ForeColor = Color.Red
-            Next
+                For X As Byte = 0 To Q.Length - 1
+                    ' The three lines are parallel. Entry X takes item X of each one.
+                    T = New String() {W(X), V(X)}
+                    ListView1.Items.Add(Q(X)).SubItems.AddRange(T)
+                    ' Paths starting with "~" are relative to the program folder. Remove(0, 1) drops
+                    ' the "~", so "~\Music" checks StartupPath & "\Music". Entries whose folder is
+                    ' missing are shown red.
+                    If Not IO.Directory.Exists(W(X)) And Not IO.Directory.Exists(Application.StartupPath & W(X).Remove(0, 1)) Then ListView1.Items(X).ForeColor = Color.Red
+                Next
             Catch ex As Exception
             End Try
         End If
